@@ -11,6 +11,12 @@ Partial Public NotInheritable Class PathSetupControl
     Public ProgramFilesPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
     Public StatusText As String = String.Empty
 
+    Public ReadOnly Property FilePathTextbox() As TextBox
+        Get
+            Return txtProgramPath
+        End Get
+    End Property
+
 #End Region
 
 #Region " Methods "
@@ -18,6 +24,38 @@ Partial Public NotInheritable Class PathSetupControl
     Public Sub New()
         InitializeComponent()
         AddHandler Me.Load, AddressOf PathSetupControl_Load
+    End Sub
+
+    ''' <summary>
+    ''' Shows the program's name, with the icon of its file where one is found, and its saved path.
+    ''' </summary>
+    Public Sub SetImageAndText(ByVal program As MyProgram)
+        lblName.Text = program.name
+        txtProgramPath.Text = program.savedpath
+        ProgramPath = IO.Path.Combine(ProgramFilesPath, program.filepath, program.filename)
+
+        Dim iconFile As String = If(IO.File.Exists(txtProgramPath.Text), txtProgramPath.Text, ProgramPath)
+        If IO.File.Exists(iconFile) Then lblName.Image = Icon.ExtractAssociatedIcon(iconFile).ToBitmap()
+    End Sub
+
+    Private Sub PathSetupControl_Load(ByVal sender As Object, ByVal e As EventArgs)
+        If Not IO.File.Exists(txtProgramPath.Text) AndAlso IO.File.Exists(ProgramPath) Then
+            txtProgramPath.Text = ProgramPath
+        End If
+        ShowStatus()
+    End Sub
+
+    Private Sub btnSetLocation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetLocation.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            txtProgramPath.Text = OpenFileDialog1.FileName
+            ShowStatus()
+        End If
+    End Sub
+
+    Private Sub ShowStatus()
+        LocationSet = IO.File.Exists(txtProgramPath.Text)
+        StatusText = If(LocationSet, "Program found.", "Program not found, please set its location.")
+        lblStatus.Text = StatusText
     End Sub
 
 #End Region
