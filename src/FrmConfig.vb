@@ -196,6 +196,7 @@ Public Class FrmConfig
             Dim mainForm As FrmMain = Me.Parent
             FrmMain.ptt.savedpath = programControl.FilePathTextbox.Text
             FrmMain.pMpc.savedpath = programControlMPC.FilePathTextbox.Text
+            FrmMain.pWinamp.savedpath = programControlWinamp.FilePathTextbox.Text
 
             ' A blank entry leaves SearchURL unchanged, though key 3 above has already been saved
             ' with the text as typed.
