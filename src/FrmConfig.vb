@@ -68,7 +68,7 @@ Public Class FrmConfig
                 ' A stored passcode of 0 means unset. The box then shows 8888 instead.
                 txtPassword.Text = 8888
             Else
-                txtPassword.Text = Me.PassCode
+                txtPassword.Text = Format(Me.PassCode, "0000")
             End If
 
             'add program control
@@ -181,8 +181,8 @@ Public Class FrmConfig
             'set ip
             If cboNic.Items.Count > 0 Then
                 Me.IPAddress = cboNic.SelectedItem.ToString
-                ' The text converts without error because isValueNormal has rejected a blank port
-                ' and the key filter admits only digits.
+                ' The texts convert without error because isValueNormal admits only a port of
+                ' digits up to 65535 and a passcode of four digits.
                 Me.Port = txtPort.Text
                 Me.PassCode = txtPassword.Text
             End If
@@ -216,7 +216,8 @@ Public Class FrmConfig
     End Function
 
     Private Function isValueNormal() As Boolean
-        If txtPort.Text.Trim = String.Empty Then
+        ' Pasted text passes the key filter, so digits and the range are checked here.
+        If txtPort.Text.Trim = String.Empty OrElse txtPort.Text Like "*[!0-9]*" OrElse Val(txtPort.Text) > 65535 Then
             MsgBox(AppText.getPrompt(), MsgBoxStyle.OkOnly, AppText.getAppName())
             Return False
         End If
@@ -226,8 +227,8 @@ Public Class FrmConfig
             Return False
         End If
 
-        ' Exactly four characters are required. Digits are enforced only by the key filter.
-        If txtPassword.Text.Length <> 4 Then
+        ' Exactly four digits are required.
+        If Not txtPassword.Text Like "[0-9][0-9][0-9][0-9]" Then
             MsgBox(AppText.getPassRequire(), MsgBoxStyle.OkOnly, AppText.getAppName())
             Return False
         End If

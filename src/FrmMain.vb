@@ -48,7 +48,7 @@ Public Class FrmMain
         Dim frm As New FrmQRCode
         frm.IP = IPAddress
         frm.Port = Port
-        frm.Passcode = PassCode
+        frm.Passcode = Format(PassCode, "0000")
 
         ' init closes the form itself when the address is missing.
         frm.init()

@@ -174,7 +174,7 @@ Public Class FormTests
         Dim dialog = OpenSettings(Sub(c)
                                       c.TabControl1.SelectedIndex = 1
                                       c.txtPort.Text = "12345"
-                                      c.txtPassword.Text = "4321"
+                                      c.txtPassword.Text = "0321"
                                       c.txtSearchEngineURL.Text = "http://search.test/?q="
                                       c.btnOk.PerformClick()
                                   End Sub)
@@ -183,34 +183,38 @@ Public Class FormTests
         Assert.Equal(DialogResult.OK, dialog.DialogResult)
         Assert.Equal(dialog.cboNic.Items(0), main.IPAddress)
         Assert.Equal(12345, main.Port)
-        Assert.Equal(4321, main.PassCode)
+        Assert.Equal(321, main.PassCode)
         Assert.Equal("http://search.test/?q=", main.SearchURL)
         Dim paths = {main.ptt, main.pMpc, main.pWinamp}.Select(Function(p) Path.Combine(p.filepath, p.filename)).ToArray()
         Assert.Equal(paths, {main.ptt.savedpath, main.pMpc.savedpath, main.pWinamp.savedpath})
-        Assert.Equal({paths(0), paths(1), "http://search.test/?q=", paths(2), main.IPAddress, "12345", "4321"},
+        Assert.Equal({paths(0), paths(1), "http://search.test/?q=", paths(2), main.IPAddress, "12345", "321"},
                      Enumerable.Range(1, 7).Select(AddressOf Setting))
+
+        ' The passcode is kept as a number; on reopening it shows its four digits again.
+        dialog = OpenSettings(Sub(c) c.btnCanecl.PerformClick())
+        Assert.Equal("0321", dialog.txtPassword.Text)
     End Sub
 
     <Fact>
-    Public Sub OkRefusesEmptyPortAndShortPasscode()
+    Public Sub OkRefusesBadPortAndPasscode()
         StartMain()
         PlacePrograms()
         Dim results As New List(Of DialogResult)
 
+        ' Pasted text passes the key filter: a port over 65535 or with a letter, a passcode of letters.
         OpenSettings(Sub(c)
                          c.TabControl1.SelectedIndex = 1
-                         c.txtPort.Text = ""
-                         c.btnOk.PerformClick()
-                         results.Add(c.DialogResult)
-                         c.txtPort.Text = "1234"
-                         c.txtPassword.Text = "123"
-                         c.btnOk.PerformClick()
-                         results.Add(c.DialogResult)
+                         For Each typed As String() In {({"", "8888"}), ({"70000", "8888"}), ({"12ab", "8888"}), ({"1234", "123"}), ({"1234", "abcd"})}
+                             c.txtPort.Text = typed(0)
+                             c.txtPassword.Text = typed(1)
+                             c.btnOk.PerformClick()
+                             results.Add(c.DialogResult)
+                         Next
                          c.btnCanecl.PerformClick()
                      End Sub)
 
-        Assert.Equal({AppText.getPrompt(), AppText.getPassRequire()}, messages)
-        Assert.Equal({"None", "None"}, results.Select(Function(r) r.ToString()))
+        Assert.Equal({AppText.getPrompt(), AppText.getPrompt(), AppText.getPrompt(), AppText.getPassRequire(), AppText.getPassRequire()}, messages)
+        Assert.Equal({"None", "None", "None", "None", "None"}, results.Select(Function(r) r.ToString()))
         Assert.Equal("", Setting(1))
         Assert.Equal(0, main.Port)
     End Sub
