@@ -77,14 +77,14 @@ Public NotInheritable Class SystemHelper
                     ' The value name must match the one read and deleted elsewhere in this class.
                     key.SetValue("winAndroidRemote", Diagnostics.Process.GetCurrentProcess.MainModule.FileName)
                     key.Close()
+                    ' The setting is saved only when the registry write above succeeded.
+                    My.Settings.startup = True
+                    My.Settings.Save()
                 Catch ex As UnauthorizedAccessException
                     MsgBox("Error, permission denied.")
                 Catch ex As Exception
                     MsgBox("Error, permission denied.")
                 End Try
-                ' The setting is saved whether or not the registry write above succeeded.
-                My.Settings.startup = True
-                My.Settings.Save()
             Else
                 Try
                     Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
@@ -92,30 +92,33 @@ Public NotInheritable Class SystemHelper
                         key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce", True)
                     End If
                     key.DeleteValue("winAndroidRemote")
+                    key.Close()
+                    My.Settings.startup = False
+                    My.Settings.Save()
                 Catch ex As UnauthorizedAccessException
                     MsgBox("Error, permission denied.")
                 Catch ex As Exception
                     MsgBox("Error, permission denied.")
                 End Try
-                My.Settings.startup = False
-                My.Settings.Save()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
     Public Shared Function IsStartupRegistered() As Boolean
-        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False)
         If key Is Nothing Then
-            key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce", True)
+            key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce", False)
         End If
         If key Is Nothing Then
             Return False
         End If
         ' True only when the value exists in Run, or in RunOnce when Run cannot be opened.
         If IsNothing(key.GetValue("winAndroidRemote")) = False Then
+            key.Close()
             Return True
         Else
+            key.Close()
             Return False
         End If
     End Function
