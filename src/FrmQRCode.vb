@@ -18,9 +18,9 @@ Public Class FrmQRCode
     ''' </summary>
     Public Sub init()
         Try
-            Dim codes = "IP:" + IP.Trim + ";PORT:" + Port.Trim + ";PORT:" + Passcode.Trim + ";"
+            Dim codes = "IP:" + IP.Trim + ";PORT:" + Port.Trim + ";PASSCODE:" + Passcode.Trim + ";"
             ' The QR image is downloaded from the chart service, so it needs network access.
-            WebBrowser1.DocumentText = "<html><table><tr><td align=""center""><img src=""http://chart.apis.google.com/chart?cht=qr&chl=" + codes + "&chs=400 "" width=""400"" height=""400"">  </td></tr></table></html>"
+            WebBrowser1.DocumentText = "<html><table><tr><td align=""center""><img src=""http://chart.apis.google.com/chart?cht=qr&chl=" + Uri.EscapeDataString(codes) + "&chs=400 "" width=""400"" height=""400"">  </td></tr></table></html>"
         Catch ex As Exception
             MsgBox("Error when get IP.")
             Me.Close()
