@@ -9,7 +9,7 @@ Public Class FrmConfig
     Public PassCode As Integer = 0
     Public SearchURL As String = String.Empty
 
-    Private PortContainsInvalidCharWhenKeyUp As Boolean = False
+    Private BackspaceKeyDown As Boolean = False
     Private programControl As PathSetupControl
     Private programControlMPC As PathSetupControl
     Private programControlWinamp As PathSetupControl
@@ -118,9 +118,9 @@ Public Class FrmConfig
     ''' </summary>
     Private Sub txtPort_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPort.KeyDown
         If e.KeyCode = Keys.Back Then
-            PortContainsInvalidCharWhenKeyUp = True
+            BackspaceKeyDown = True
         Else
-            PortContainsInvalidCharWhenKeyUp = False
+            BackspaceKeyDown = False
         End If
     End Sub
 
@@ -129,7 +129,7 @@ Public Class FrmConfig
 
         ' While the flag is set, the key passes unfiltered. Otherwise any character outside 0-9 is
         ' dropped.
-        If PortContainsInvalidCharWhenKeyUp Then
+        If BackspaceKeyDown Then
             e.Handled = False
         Else
             If temp.IndexOf(e.KeyChar) = -1 Then
@@ -140,16 +140,16 @@ Public Class FrmConfig
     
     Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
         If e.KeyCode = Keys.Back Then
-            PortContainsInvalidCharWhenKeyUp = True
+            BackspaceKeyDown = True
         Else
-            PortContainsInvalidCharWhenKeyUp = False
+            BackspaceKeyDown = False
         End If
     End Sub
 
     Private Sub txtPassword_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPassword.KeyPress
         Dim temp As String = "0123456789"
 
-        If PortContainsInvalidCharWhenKeyUp Then
+        If BackspaceKeyDown Then
             e.Handled = False
         Else
             If temp.IndexOf(e.KeyChar) = -1 Then
