@@ -22,7 +22,7 @@ Public Class FrmConfig
         ignoreValueChanged = True
 
         Try
-            Me.Text = Me.Text & " v" & AppText.getAppName() & " ver " & Me.ProductVersion & ""
+            Me.Text = Me.Text & " v" & AppText.getAppName() & " ver " & Me.ProductVersion
 
             Dim ipEntry As IPHostEntry = System.Net.Dns.GetHostByName(System.Net.Dns.GetHostName())
             Dim index As Integer
@@ -77,7 +77,6 @@ Public Class FrmConfig
             programControlMPC = New PathSetupControl
             programControlWinamp = New PathSetupControl
 
-            Dim main As FrmMain = Me.Parent
             Try
                 programControl.SetImageAndText(FrmMain.ptt)
                 panelProgramlist.Controls.Add(programControl)
@@ -193,7 +192,6 @@ Public Class FrmConfig
             SaveSetting(AppText.getAppName(), "Setting", 3, txtSearchEngineURL.Text)
             SaveSetting(AppText.getAppName(), "Setting", 4, programControlWinamp.FilePathTextbox.Text)
 
-            Dim mainForm As FrmMain = Me.Parent
             FrmMain.ptt.savedpath = programControl.FilePathTextbox.Text
             FrmMain.pMpc.savedpath = programControlMPC.FilePathTextbox.Text
             FrmMain.pWinamp.savedpath = programControlWinamp.FilePathTextbox.Text
