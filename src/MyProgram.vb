@@ -25,17 +25,17 @@ Public Class MyProgram
     Private MnameJ As String
     Private Mdata As String
     Private Mtag As String
-    Private MepSavedpath As String
+    Private Msavedpath As String
 
     ''' <summary>
     ''' Kept apart from filepath and filename; setting one never updates the others.
     ''' </summary>
     Public Property savedpath() As String
         Get
-            Return MepSavedpath
+            Return Msavedpath
         End Get
         Set(ByVal value As String)
-            MepSavedpath = value
+            Msavedpath = value
         End Set
     End Property
 
