@@ -22,7 +22,7 @@ Public NotInheritable Class AppText
         Return "The passcode must be 4 digits."
     End Function
 
-    Public Shared Function getPassNotMatch() As String
+    Public Shared Function getPathNotSet() As String
         Return "The location of a program is not set. Save anyway?"
     End Function
 

@@ -163,7 +163,7 @@ Public Class FrmConfig
         ' If a program path is not set, the user is asked. Answering No switches to the program
         ' tab (index 1) and saves nothing.
         If Not isAllEnabled() Then
-            Dim msgRes As Microsoft.VisualBasic.MsgBoxResult = MsgBox(AppText.getPassNotMatch(), MsgBoxStyle.YesNo, AppText.getAppName())
+            Dim msgRes As Microsoft.VisualBasic.MsgBoxResult = MsgBox(AppText.getPathNotSet(), MsgBoxStyle.YesNo, AppText.getAppName())
             If msgRes = MsgBoxResult.Yes Then
                 doseSaveSetting = True
             Else

@@ -234,7 +234,7 @@ Public Class FormTests
                          c.btnCanecl.PerformClick()
                      End Sub, DialogResult.No)
 
-        Assert.Equal({AppText.getPassNotMatch()}, messages)
+        Assert.Equal({AppText.getPathNotSet()}, messages)
         Assert.Equal(1, tab)
         Assert.Equal(DialogResult.None, result)
         Assert.Equal("", Setting(1))
